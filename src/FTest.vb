@@ -31,7 +31,7 @@ Public Class FTest
                 With newpic               'Use with to modificator
                     ' i \ 3 is integer division, giving row 0 for pictures 0-2 and row 1 for 3-5;
                     ' e.g. i = 4 gives Top + h.
-                    tp = Panel3.ClientRectangle.Top + i \ 3 * h   'Formula to keeps the position 3 colums 2 rows
+                    tp = Panel3.ClientRectangle.Top + (i \ 3) * h   'Formula to keeps the position 3 colums 2 rows
                     ' The column is i mod 3, so pictures 3-5 start again at the left edge.
                     If i > 2 Then
                         lf = Panel3.ClientRectangle.Left + (i - 3) * w  'Formula to keeps the position 3 colums 2 rows
