@@ -9,6 +9,11 @@ Public Class FTest
         Dim h, w, n, tp, lf As Integer
         If explorer.ShowDialog = Windows.Forms.DialogResult.Cancel Then
         Else
+            ' The new choice replaces the pictures shown before; their images are released with them.
+            For Each old As PictureBox In Panel3.Controls.OfType(Of PictureBox)().ToList()
+                old.Image.Dispose()
+                old.Dispose()
+            Next
             n = explorer.FileNames.Count 'Number of Files
 
             ' Only the first six files fit the grid; the rest are ignored.

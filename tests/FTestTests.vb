@@ -49,7 +49,8 @@ Public Class FTestTests
     Public Sub NewLaysOutTheFirstSixImagesThreeColumnsByTwoRows()
         Using form As New FTest()
             form.Show()
-            ClickNew(form, MakeImages())
+            Dim images = MakeImages()
+            ClickNew(form, images)
             Dim panel = form.Controls("Panel3")
             Dim area = panel.ClientRectangle
             Dim w = CInt(area.Width / 3), h = CInt(area.Height / 2)
@@ -60,6 +61,9 @@ Public Class FTestTests
                 Assert.Equal(10 + i, pictures(i).Image.Width)
                 Assert.Equal(PictureBoxSizeMode.StretchImage, pictures(i).SizeMode)
             Next
+            ' A second New shows only the newly chosen images.
+            ClickNew(form, images.Skip(5).ToArray())
+            Assert.Equal({15, 16}, panel.Controls.OfType(Of PictureBox).Select(Function(p) p.Image.Width))
         End Using
     End Sub
 
